@@ -8,8 +8,9 @@ Imports Cylaza.Sysatro.CAS.Core
 Imports Cylaza.Sysatro.CAS.Domain
 
 
-Partial Class FA_AccountsSetup
+Partial Public Class FA_AccountsSetup
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
     Private _genFun As New GenFunction
     Private _FAInterfaceBLL As New FAInterfaceBLL()
 
@@ -103,7 +104,7 @@ Partial Class FA_AccountsSetup
             Else
                 grdMarking.DataSource = Nothing
                 grdMarking.DataBind()
-                _genFun.RunScript(Me, "ShowError('Warning','No data Found')", False)
+                _genFun.RunScript(Me, "ShowError('Warning','No data Found')", True)
                 Return False
             End If
         Catch ex As Exception
