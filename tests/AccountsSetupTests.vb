@@ -90,8 +90,9 @@ Public Class AccountsSetupTests
         Assert.Equal({"Search " & token & " one", "SEARCH " & token.ToUpperInvariant() & " TWO"},
                      Search(page, "h " & token).Select(Function(row) row(1)))
 
-        Assert.Empty(Search(page, NewName("Nothing")))
-        Assert.Contains("No data Found", page.Html)
+        ' A search that finds nothing empties the grid and says so, after the browser's partial postback too.
+        Assert.Contains("No data Found", page.PostPartial("btnView", "txtSearch", NewName("Nothing")))
+        Assert.Empty(page.Rows())
     End Sub
 
     <Fact>

@@ -3,7 +3,7 @@
 ''' posts the page's form back as a browser does, with its hidden and text fields.
 ''' </summary>
 Public Class PageSession
-    Public Const Url As String = "http://127.0.0.1:8080/FAInterface/AccountsSetup.aspx"
+    Private Const Url As String = "http://127.0.0.1:8080/FAInterface/AccountsSetup.aspx"
 
     Private ReadOnly _client As New HttpClient(New HttpClientHandler With {.CookieContainer = New CookieContainer()})
 
@@ -33,6 +33,19 @@ Public Class PageSession
         Html = response.Content.ReadAsStringAsync().Result
         Assert.True(response.IsSuccessStatusCode, Html)
         Return Html
+    End Function
+
+    ''' <summary>
+    ''' Posts as the browser's script does from inside the update panel: a partial postback, answered
+    ''' with the panel's new content and the scripts to run instead of a whole page.
+    ''' </summary>
+    Public Function PostPartial(ByVal eventTarget As String, ParamArray changes As String()) As String
+        _client.DefaultRequestHeaders.Add("X-MicrosoftAjax", "Delta=true")
+        Try
+            Return Post(eventTarget, {"ScriptManager1", "UpdatePanel1|" & eventTarget, "__ASYNCPOST", "true"}.Concat(changes).ToArray())
+        Finally
+            _client.DefaultRequestHeaders.Remove("X-MicrosoftAjax")
+        End Try
     End Function
 
     ''' <summary>Posts a click on an image button, such as grdMarking$ctl02$imgAdd.</summary>
