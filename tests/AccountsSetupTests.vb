@@ -139,7 +139,7 @@ Public Class AccountsSetupTests
         Save(page, name)
         Search(page, name)
         Dim badCode As String = NewName("bad")
-        page.Post("", "grdMarking$ctl02$hdnNaccCode", badCode, "grdMarking$ctl02$imgDelete.x", "5", "grdMarking$ctl02$imgDelete.y", "5")
+        page.Click("grdMarking$ctl02$imgDelete", "grdMarking$ctl02$hdnNaccCode", badCode)
         Dim logFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src/App_Data/ErrorLog.txt")
         Assert.Contains("grdMarking_RowCommand", File.ReadAllLines(logFile).Single(Function(line) line.Contains(badCode)))
     End Sub

@@ -48,9 +48,9 @@ Public Class PageSession
         End Try
     End Function
 
-    ''' <summary>Posts a click on an image button, such as grdMarking$ctl02$imgAdd.</summary>
-    Public Function Click(ByVal imageButton As String) As String
-        Return Post("", imageButton & ".x", "5", imageButton & ".y", "5")
+    ''' <summary>Posts a click on an image button, such as grdMarking$ctl02$imgAdd, with the fields changed as in Post.</summary>
+    Public Function Click(ByVal imageButton As String, ParamArray changes As String()) As String
+        Return Post("", {imageButton & ".x", "5", imageButton & ".y", "5"}.Concat(changes).ToArray())
     End Function
 
     ''' <summary>The value of the input named name, or "" when it has none.</summary>

@@ -9,7 +9,7 @@ Namespace Cylaza.Sysatro.CAS.Core
         ''' Throws when the request has no session state.
         ''' </summary>
         Public Sub CheckSession()
-            If HttpContext.Current Is Nothing OrElse HttpContext.Current.Session Is Nothing Then
+            If HttpContext.Current.Session Is Nothing Then
                 Throw New InvalidOperationException("The request has no session.")
             End If
         End Sub
