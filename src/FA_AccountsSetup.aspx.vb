@@ -61,6 +61,7 @@ Partial Public Class FA_AccountsSetup
                 Dim _genFun As New GenFunction()
 
                 _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+                _genFun.RunScript(Me, "ShowError('Error','There is an Error')", True)
             End Try
         End If
     End Sub
