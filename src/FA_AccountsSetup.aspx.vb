@@ -43,7 +43,7 @@ Partial Public Class FA_AccountsSetup
         ' hdnAccCode is filled only by the EditRow command and emptied by ClearFileds. A blank
         ' value means no grid row is loaded in the form.
         If hdnAccCode.Value <> "" Then
-            _FAAccountMapDto.AccountCode1 = hdnAccCode.Value
+            _FAAccountMapDto.AccountCode = hdnAccCode.Value
         End If
         If _FAInterfaceBLL.CheckAccountExistance(_FAAccountMapDto) Then
             _genFun.RunScript(Me, "ShowError('Warning', 'Account already exists!');", True)
@@ -173,7 +173,7 @@ Partial Public Class FA_AccountsSetup
 
             ElseIf e.CommandName = "DeleteRow" Then
                 Dim row As GridViewRow = CType((CType(e.CommandSource, Control)).NamingContainer, GridViewRow)
-                _FAAccountMapDto.AccountCode1 = CType(row.FindControl("hdnNaccCode"), HtmlInputHidden).Value
+                _FAAccountMapDto.AccountCode = CType(row.FindControl("hdnNaccCode"), HtmlInputHidden).Value
                 If _FAInterfaceBLL.DeleteAccount(_FAAccountMapDto) = True Then
                     _genFun.RunScript(Me, "ShowError('Info','Account updated successfully')", True)
                     ClearFileds()

@@ -10,7 +10,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
         ''' <summary>
         ''' The account's NACC_CODE; 0 while no saved account is loaded.
         ''' </summary>
-        Public Property AccountCode1 As Integer
+        Public Property AccountCode As Integer
 
     End Class
 

@@ -29,13 +29,13 @@ Namespace Cylaza.Sysatro.CAS.Domain
         End Function
 
         ''' <summary>
-        ''' True when an account other than dto.AccountCode1 has the same name in any letter case.
+        ''' True when an account other than dto.AccountCode has the same name in any letter case.
         ''' </summary>
         Public Function CheckAccountExistance(ByVal dto As FAAccountMapDto) As Boolean
             Dim command As NpgsqlCommand = CreateCommand(
                 "SELECT count(*) FROM fa_accounts WHERE lower(cacc_desc) = lower(@name) AND nacc_code <> @code")
             command.Parameters.AddWithValue("name", dto.AccountName)
-            command.Parameters.AddWithValue("code", dto.AccountCode1)
+            command.Parameters.AddWithValue("code", dto.AccountCode)
             Using command.Connection
                 Return CLng(command.ExecuteScalar()) > 0
             End Using
@@ -46,11 +46,11 @@ Namespace Cylaza.Sysatro.CAS.Domain
         ''' was written.
         ''' </summary>
         Public Function SaveAccountInfo(ByVal dto As FAAccountMapDto) As Boolean
-            Dim command As NpgsqlCommand = CreateCommand(If(dto.AccountCode1 = 0,
+            Dim command As NpgsqlCommand = CreateCommand(If(dto.AccountCode = 0,
                 "INSERT INTO fa_accounts (cacc_desc) VALUES (@name)",
                 "UPDATE fa_accounts SET cacc_desc = @name WHERE nacc_code = @code"))
             command.Parameters.AddWithValue("name", dto.AccountName)
-            command.Parameters.AddWithValue("code", dto.AccountCode1)
+            command.Parameters.AddWithValue("code", dto.AccountCode)
             Using command.Connection
                 Return command.ExecuteNonQuery() > 0
             End Using
@@ -63,7 +63,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
             Dim command As NpgsqlCommand = CreateCommand(
                 "UPDATE fa_accounts SET status = CASE WHEN status = 'ACTIVE' THEN 'INACTIVE' ELSE 'ACTIVE' END " &
                 "WHERE nacc_code = @code")
-            command.Parameters.AddWithValue("code", dto.AccountCode1)
+            command.Parameters.AddWithValue("code", dto.AccountCode)
             Using command.Connection
                 Return command.ExecuteNonQuery() > 0
             End Using
