@@ -93,8 +93,7 @@ Partial Public Class FA_AccountsSetup
     ''' </summary>
     Public Function FillRepeater(Optional ByVal strKeywd As String = Nothing) As Boolean
         Try
-            Dim dtblAccounts As New DataTable
-            dtblAccounts = _FAInterfaceBLL.GetAccountsDetials(strKeywd)
+            Dim dtblAccounts As DataTable = _FAInterfaceBLL.GetAccountsDetials(strKeywd)
 
             ' On postbacks the grid is not rebound here. Each handler that changes the data, page
             ' or filter calls FillRepeater itself.
@@ -157,22 +156,21 @@ Partial Public Class FA_AccountsSetup
         End Try
     End Sub
     Protected Sub grdMarking_RowCommand(ByVal sender As Object, ByVal e As GridViewCommandEventArgs) Handles grdMarking.RowCommand
-        Dim dtblAttribute As New DataTable, _FAAccountMapDto As New FAAccountMapDto, _FAInterfaceBLL As New FAInterfaceBLL, _
+        Dim _FAAccountMapDto As New FAAccountMapDto, _FAInterfaceBLL As New FAInterfaceBLL, _
             objGenFun As GenFunction
 
-        Dim i As Int32 = 1
         Try
             If e.CommandName = "EditRow" Then
                 ' The clicked control's naming container is its grid row. If the template lacks
                 ' hdnNaccCode or lblAccountName, the cast yields Nothing and the exception is
                 ' logged.
-                Dim row As GridViewRow = CType((CType(e.CommandSource, Control)).NamingContainer, GridViewRow)
+                Dim row As GridViewRow = CType(CType(e.CommandSource, Control).NamingContainer, GridViewRow)
                 hdnAccCode.Value = CType(row.FindControl("hdnNaccCode"), HtmlInputHidden).Value
                 txtAccountName.Value = CType(row.FindControl("lblAccountName"), Label).Text
 
 
             ElseIf e.CommandName = "DeleteRow" Then
-                Dim row As GridViewRow = CType((CType(e.CommandSource, Control)).NamingContainer, GridViewRow)
+                Dim row As GridViewRow = CType(CType(e.CommandSource, Control).NamingContainer, GridViewRow)
                 _FAAccountMapDto.AccountCode = CType(row.FindControl("hdnNaccCode"), HtmlInputHidden).Value
                 If _FAInterfaceBLL.DeleteAccount(_FAAccountMapDto) = True Then
                     _genFun.RunScript(Me, "ShowError('Info','Account updated successfully')", True)
